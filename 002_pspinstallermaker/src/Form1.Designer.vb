@@ -32,8 +32,10 @@ Partial Class Form1
         Me.Label5 = New System.Windows.Forms.Label()
         Me.Label6 = New System.Windows.Forms.Label()
         Me.TextBox5 = New System.Windows.Forms.TextBox()
+        Me.Button1 = New System.Windows.Forms.Button()
         Me.Label7 = New System.Windows.Forms.Label()
         Me.TextBox6 = New System.Windows.Forms.TextBox()
+        Me.Button3 = New System.Windows.Forms.Button()
         Me.xmlintro = New System.Windows.Forms.TextBox()
         Me.xmlend = New System.Windows.Forms.TextBox()
         Me.spacer = New System.Windows.Forms.TextBox()
@@ -148,6 +150,16 @@ Partial Class Form1
         Me.TextBox5.Size = New System.Drawing.Size(270, 20)
         Me.TextBox5.TabIndex = 14
         '
+        'Button1
+        '
+        Me.Button1.ForeColor = System.Drawing.Color.Black
+        Me.Button1.Location = New System.Drawing.Point(94, 154)
+        Me.Button1.Name = "Button1"
+        Me.Button1.Size = New System.Drawing.Size(30, 22)
+        Me.Button1.TabIndex = 15
+        Me.Button1.Text = "..."
+        Me.Button1.UseVisualStyleBackColor = True
+        '
         'Label7
         '
         Me.Label7.AutoSize = True
@@ -164,6 +176,16 @@ Partial Class Form1
         Me.TextBox6.Name = "TextBox6"
         Me.TextBox6.Size = New System.Drawing.Size(270, 20)
         Me.TextBox6.TabIndex = 17
+        '
+        'Button3
+        '
+        Me.Button3.ForeColor = System.Drawing.Color.Black
+        Me.Button3.Location = New System.Drawing.Point(94, 180)
+        Me.Button3.Name = "Button3"
+        Me.Button3.Size = New System.Drawing.Size(30, 22)
+        Me.Button3.TabIndex = 18
+        Me.Button3.Text = "..."
+        Me.Button3.UseVisualStyleBackColor = True
         '
         'xmlintro
         '
@@ -227,8 +249,10 @@ Partial Class Form1
         Me.Controls.Add(Me.spacer)
         Me.Controls.Add(Me.xmlend)
         Me.Controls.Add(Me.xmlintro)
+        Me.Controls.Add(Me.Button3)
         Me.Controls.Add(Me.TextBox6)
         Me.Controls.Add(Me.Label7)
+        Me.Controls.Add(Me.Button1)
         Me.Controls.Add(Me.TextBox5)
         Me.Controls.Add(Me.Label6)
         Me.Controls.Add(Me.Label5)
@@ -262,8 +286,10 @@ Partial Class Form1
     Friend WithEvents Label5 As System.Windows.Forms.Label
     Friend WithEvents Label6 As System.Windows.Forms.Label
     Friend WithEvents TextBox5 As System.Windows.Forms.TextBox
+    Friend WithEvents Button1 As System.Windows.Forms.Button
     Friend WithEvents Label7 As System.Windows.Forms.Label
     Friend WithEvents TextBox6 As System.Windows.Forms.TextBox
+    Friend WithEvents Button3 As System.Windows.Forms.Button
     Friend WithEvents xmlintro As System.Windows.Forms.TextBox
     Friend WithEvents xmlend As System.Windows.Forms.TextBox
     Friend WithEvents spacer As System.Windows.Forms.TextBox
