@@ -60,8 +60,9 @@ Module Harness
     ''' returns what it printed.
     ''' </summary>
     Function RunChild(ByVal folder As String, ByVal home As String, ByVal ParamArray args() As String) As String
-        Dim start As New ProcessStartInfo("mono", """" & Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Tests.exe") & """ """ & String.Join(""" """, args) & """") With {
-            .WorkingDirectory = folder, .UseShellExecute = False, .RedirectStandardOutput = True, .RedirectStandardError = True}
+        Dim start As ProcessStartInfo = Mono(folder, "Tests.exe", args)
+        start.RedirectStandardOutput = True
+        start.RedirectStandardError = True
         start.EnvironmentVariables("TMPDIR") = home
         start.EnvironmentVariables("HOME") = home
         Using child As Process = Process.Start(start)
@@ -77,13 +78,19 @@ Module Harness
     ''' seconds later.
     ''' </summary>
     Function KeepsRunning(ByVal folder As String, ByVal program As String) As Boolean
-        Dim start As New ProcessStartInfo("mono", """" & Path.Combine(AppDomain.CurrentDomain.BaseDirectory, program) & """") With {
-            .WorkingDirectory = folder, .UseShellExecute = False}
-        Using started As Process = Process.Start(start)
+        Using started As Process = Process.Start(Mono(folder, program))
             If started.WaitForExit(3000) Then Return False
             started.Kill()
             Return True
         End Using
+    End Function
+
+    Private Function Mono(ByVal folder As String, ByVal program As String, ByVal ParamArray args() As String) As ProcessStartInfo
+        Dim commandLine As String = """" & Path.Combine(AppDomain.CurrentDomain.BaseDirectory, program) & """"
+        For Each arg As String In args
+            commandLine &= " """ & arg & """"
+        Next
+        Return New ProcessStartInfo("mono", commandLine) With {.WorkingDirectory = folder, .UseShellExecute = False}
     End Function
 
     Function Find(Of T As Control)(ByVal form As Form, ByVal name As String) As T
