@@ -26,59 +26,56 @@ Public Class Zip
     End Function
 
     Public Function NewZip(ByVal zipPath As String) As Boolean
-        If Not Unlocked() Then Return False
-        newZipPath = zipPath
-        entries.Clear()
-        Return True
+        Return Attempt(Sub()
+                           newZipPath = zipPath
+                           entries.Clear()
+                       End Sub)
     End Function
 
     ''' <summary>
     ''' Adds the folder's files, with recurse its subfolders' too, under names relative to the folder.
     ''' </summary>
     Public Function AppendFiles(ByVal folder As String, ByVal recurse As Boolean) As Boolean
-        If Not Unlocked() Then Return False
-        Try
-            Dim options As SearchOption = If(recurse, SearchOption.AllDirectories, SearchOption.TopDirectoryOnly)
-            For Each file As String In Directory.GetFiles(folder, "*", options)
-                entries(file.Substring(folder.Length).Replace("\"c, "/"c).TrimStart("/"c)) = file
-            Next
-            Return True
-        Catch ex As Exception
-            Return Failed(ex.Message)
-        End Try
+        Return Attempt(Sub()
+                           Dim options As SearchOption = If(recurse, SearchOption.AllDirectories, SearchOption.TopDirectoryOnly)
+                           For Each file As String In Directory.GetFiles(folder, "*", options)
+                               entries(file.Substring(folder.Length).Replace("\"c, "/"c).TrimStart("/"c)) = file
+                           Next
+                       End Sub)
     End Function
 
     Public Function WriteZipAndClose() As Boolean
-        If Not Unlocked() Then Return False
-        Try
-            Using archive As New ZipArchive(New FileStream(newZipPath, FileMode.Create), ZipArchiveMode.Create)
-                For Each entry As KeyValuePair(Of String, String) In entries
-                    archive.CreateEntryFromFile(entry.Value, entry.Key)
-                Next
-            End Using
-            entries.Clear()
-            Return True
-        Catch ex As Exception
-            Return Failed(ex.Message)
-        End Try
+        Return Attempt(Sub()
+                           Using archive As New ZipArchive(New FileStream(newZipPath, FileMode.Create), ZipArchiveMode.Create)
+                               For Each entry As KeyValuePair(Of String, String) In entries
+                                   archive.CreateEntryFromFile(entry.Value, entry.Key)
+                               Next
+                           End Using
+                           entries.Clear()
+                       End Sub)
     End Function
 
     Public Function OpenZip(ByVal zipPath As String) As Boolean
-        If Not Unlocked() Then Return False
-        Try
-            ZipFile.OpenRead(zipPath).Dispose()
-            openedZipPath = zipPath
-            Return True
-        Catch ex As Exception
-            Return Failed(ex.Message)
-        End Try
+        Return Attempt(Sub()
+                           ZipFile.OpenRead(zipPath).Dispose()
+                           openedZipPath = zipPath
+                       End Sub)
     End Function
 
     Public Function WriteExe(ByVal exePath As String) As Boolean
+        Return Attempt(Sub()
+                           If openedZipPath Is Nothing Then Throw New InvalidOperationException("No archive is open.")
+                           File.Copy(openedZipPath, exePath, True)
+                       End Sub)
+    End Function
+
+    ''' <summary>
+    ''' Runs a call once unlocked; a failure returns False with its reason in LastErrorText.
+    ''' </summary>
+    Private Function Attempt(ByVal work As Action) As Boolean
         If Not Unlocked() Then Return False
-        If openedZipPath Is Nothing Then Return Failed("No archive is open.")
         Try
-            File.Copy(openedZipPath, exePath, True)
+            work()
             Return True
         Catch ex As Exception
             Return Failed(ex.Message)
