@@ -57,11 +57,12 @@ Public Class InstallerTests
             Dim drive As String = NewFolder()
             Find(Of TextBox)(installer, "txtdriveletter").Text = drive
             Find(Of Button)(installer, "btninstall").PerformClick()
+            Find(Of Button)(installer, "btninstall").PerformClick()
             Assert.Equal("eboot", File.ReadAllText(Path.Combine(drive, "PSP", "GAME", "Demo", "EBOOT.PBP")))
             Find(Of TextBox)(installer, "txtdriveletter").Text = Path.Combine(drive, "missing")
             Find(Of Button)(installer, "btninstall").PerformClick()
             Assert.False(Directory.Exists(Path.Combine(drive, "missing")))
-            Assert.Equal({"Demo has been successfully installed on your PSP!", "The PSP Drive letter is invalid!"}, dialogs.Said)
+            Assert.Equal({"Demo has been successfully installed on your PSP!", "Demo has been successfully installed on your PSP!", "The PSP Drive letter is invalid!"}, dialogs.Said)
         End Using
     End Sub
 

@@ -32,6 +32,7 @@ Public Class MakerTests
 
     <Fact>
     Sub StartLaysOutThePackageAndStopsAtTheLock()
+        Start("locked", fields)
         Dim said As String = Start("locked", fields)
         Dim package As String = Path.Combine(home, "klminstDemo")
         Assert.Equal("eboot", File.ReadAllText(Path.Combine(package, "root", "PSP", "GAME", "Demo", "EBOOT.PBP")))

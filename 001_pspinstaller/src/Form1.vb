@@ -53,14 +53,14 @@ Public Class Form1
     End Sub
     ''' <summary>
     ''' The whole tree is copied depth-first. An empty folder runs neither loop, and File.Copy
-    ''' without overwrite throws if the target file already exists.
+    ''' overwrites a file that an earlier install left on the drive.
     ''' </summary>
     Private Sub CopyFiles(ByVal FolderFrom As DirectoryInfo, ByVal FolderTo As DirectoryInfo)
         Dim Files() As String = Directory.GetFiles(FolderFrom.FullName)
         Dim Directories() As String = Directory.GetDirectories(FolderFrom.FullName)
         For X As Integer = Files.GetLowerBound(0) To Files.GetUpperBound(0)
             File.Copy(Files(X), FolderTo.FullName + "\" + _
-                New FileInfo(Files(X)).Name)
+                New FileInfo(Files(X)).Name, True)
         Next X
         For X As Integer = Directories.GetLowerBound(0) To Directories.GetUpperBound(0)
             Dim DirName As String = New DirectoryInfo(Directories(X)).Name
@@ -91,7 +91,7 @@ Public Class Form1
     End Sub
     Sub getXMLdata()
         If System.IO.File.Exists(Directory.GetCurrentDirectory() + "\installer\main.xml") Then
-            Dim reader As New XmlTextReader(Directory.GetCurrentDirectory() + "\installer\main.xml")
+            Using reader As New XmlTextReader(Directory.GetCurrentDirectory() + "\installer\main.xml")
             reader.XmlResolver = Nothing
             reader.WhitespaceHandling = WhitespaceHandling.None
             ' These two reads skip the opening nodes ahead of the record element.
@@ -118,7 +118,7 @@ Public Class Form1
                 LinkLabel1.Text = CStr(website)
 
             End While
-            reader.Close()
+            End Using
         Else
             MsgBox("XML Configuration file missing!")
             End

@@ -117,9 +117,9 @@ Public Class Form1
         Dim website As String
 
         Dim mainxml As String = My.Computer.FileSystem.SpecialDirectories.Temp & "\klminst" & TextBox1.Text & "\installer\main.xml"
-        nameinstall = "    <appName>" & TextBox1.Text & "</appName>"
-        author = "    <author>" & TextBox2.Text & "</author>"
-        website = "    <website>" & TextBox3.Text & "</website>"
+        nameinstall = "    <appName>" & System.Security.SecurityElement.Escape(TextBox1.Text) & "</appName>"
+        author = "    <author>" & System.Security.SecurityElement.Escape(TextBox2.Text) & "</author>"
+        website = "    <website>" & System.Security.SecurityElement.Escape(TextBox3.Text) & "</website>"
 
 
         IO.File.WriteAllText(mainxml, xmlintro.Text & nameinstall & spacer.Text & author & spacer.Text & website & spacer.Text & xmlend.Text)
@@ -168,6 +168,10 @@ Public Class Form1
                 Directory.CreateDirectory(My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\My Homebrew\")
             End If
 
+            ' A run that stopped before finishing leaves its folder behind; the copies don't overwrite.
+            If Directory.Exists(My.Computer.FileSystem.SpecialDirectories.Temp & "\klminst" & TextBox1.Text & "\") Then
+                Directory.Delete(My.Computer.FileSystem.SpecialDirectories.Temp & "\klminst" & TextBox1.Text & "\", True)
+            End If
             Directory.CreateDirectory(My.Computer.FileSystem.SpecialDirectories.Temp & "\klminst" & TextBox1.Text & "\")
             copytodest()
         End If
