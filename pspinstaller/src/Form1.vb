@@ -71,7 +71,7 @@ Public Class Form1
             CopyFiles(New DirectoryInfo(FolderFrom.FullName + "\" + DirName), DestFolder)
         Next X
     End Sub
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btninstall.Click
+    Private Sub btninstall_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btninstall.Click
         If System.IO.Directory.Exists(txtdriveletter.Text) Then
             Dim currentloc As String = (Directory.GetCurrentDirectory + "\root\")
             Dim pspdrive As String = (txtdriveletter.Text + "\")
@@ -84,7 +84,7 @@ Public Class Form1
             MsgBox("The PSP Drive letter is invalid!")
         End If
     End Sub
-    Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnend.Click
+    Private Sub btnend_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnend.Click
         MsgBox("Application created by RennoVan Network (RennoVan.example)", _
                MsgBoxStyle.Exclamation, "Application created by RennoVan Network")
         End
