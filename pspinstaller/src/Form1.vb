@@ -107,15 +107,15 @@ Public Class Form1
                 ' author and website come in exactly this order.
                 reader.Read()
 
-                Dim appNameValue As Object = reader.ReadElementString("appName")
-                Dim author As Object = reader.ReadElementString("author")
-                Dim website As Object = reader.ReadElementString("website")
+                Dim appNameValue As String = reader.ReadElementString("appName")
+                Dim author As String = reader.ReadElementString("author")
+                Dim website As String = reader.ReadElementString("website")
 
                 appname = appNameValue
                 appauthor = author
 
                 Label3.Text = appauthor
-                LinkLabel1.Text = CStr(website)
+                LinkLabel1.Text = website
 
             End While
             End Using
