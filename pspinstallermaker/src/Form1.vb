@@ -89,8 +89,8 @@ Public Class Form1
 
         Dim FolderFrom As String = TextBox4.Text
         ' For the name "Demo" this is %TEMP%\klminstDemo\root.
-        Dim NewFolder1 As String = My.Computer.FileSystem.SpecialDirectories.Temp & "\klminst" & TextBox1.Text & "\root"
-        Dim NewFolder As DirectoryInfo = System.IO.Directory.CreateDirectory(NewFolder1 & "\")
+        Dim NewFolderPath As String = My.Computer.FileSystem.SpecialDirectories.Temp & "\klminst" & TextBox1.Text & "\root"
+        Dim NewFolder As DirectoryInfo = System.IO.Directory.CreateDirectory(NewFolderPath & "\")
 
         CopyFiles(New DirectoryInfo(FolderFrom), NewFolder)
         prepeverything()
